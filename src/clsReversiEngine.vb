@@ -73,6 +73,7 @@ Public Event RedrawNeeded()
                 m_oStartingBoard = m_oReversiBoard.Copy
                 ' If the first player has no move, the game can pass or end at once.
                 Me.RecalcScore()
+                m_oScore.TurnNumber = 1
                 CheckPlayerStatus()
           
                 'We are ending a game or doing something which interupts play
@@ -204,7 +205,7 @@ Public Event RedrawNeeded()
         For LoopCount As Integer = 1 To iEmptyCellCount
             Dim iCellCollectionIndex As Integer
             Dim oCellPosition As clsBoard.t_Position
-            iCellCollectionIndex = Int(Rnd() * (oEmptyCells.Count - 1)) + 1
+            iCellCollectionIndex = Int(Rnd() * oEmptyCells.Count) + 1
             oCellPosition = oEmptyCells(iCellCollectionIndex)
             m_oReversiBoard.SetCell(oCellPosition.X, oCellPosition.Y, clsReversiBoard.et_CellContent.Wall)
 
