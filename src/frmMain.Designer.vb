@@ -54,12 +54,14 @@ Partial Class frmMain
         Me.lblTurn = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblToMove = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblState = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.stsMessage = New System.Windows.Forms.StatusStrip()
         Me.lblMessage = New System.Windows.Forms.ToolStripStatusLabel()
         Me.dspBoard = New ReversiFlex.clsDispBoard()
         Me.dlgOpen = New System.Windows.Forms.OpenFileDialog()
         Me.dlgSave = New System.Windows.Forms.SaveFileDialog()
         Me.mnuMain.SuspendLayout()
         Me.stsStatus.SuspendLayout()
+        Me.stsMessage.SuspendLayout()
         Me.SuspendLayout()
         '
         'mnuMain
@@ -222,11 +224,21 @@ Partial Class frmMain
         '
         'stsStatus
         '
-        Me.stsStatus.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.lblPlayer1, Me.lblPlayer2, Me.lblEmpty, Me.lblTurn, Me.lblToMove, Me.lblState, Me.lblMessage})
+        Me.stsStatus.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.lblPlayer1, Me.lblPlayer2, Me.lblEmpty, Me.lblTurn, Me.lblToMove, Me.lblState})
         Me.stsStatus.Location = New System.Drawing.Point(0, 504)
         Me.stsStatus.Name = "stsStatus"
         Me.stsStatus.Size = New System.Drawing.Size(480, 22)
+        Me.stsStatus.SizingGrip = False
         Me.stsStatus.TabIndex = 2
+        '
+        'stsMessage
+        '
+        Me.stsMessage.AutoSize = False
+        Me.stsMessage.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.lblMessage})
+        Me.stsMessage.Location = New System.Drawing.Point(0, 526)
+        Me.stsMessage.Name = "stsMessage"
+        Me.stsMessage.Size = New System.Drawing.Size(480, 22)
+        Me.stsMessage.TabIndex = 3
         '
         'dspBoard
         '
@@ -249,9 +261,10 @@ Partial Class frmMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(480, 526)
+        Me.ClientSize = New System.Drawing.Size(480, 548)
         Me.Controls.Add(Me.dspBoard)
         Me.Controls.Add(Me.stsStatus)
+        Me.Controls.Add(Me.stsMessage)
         Me.Controls.Add(Me.mnuMain)
         Me.MainMenuStrip = Me.mnuMain
         Me.Name = "frmMain"
@@ -260,6 +273,8 @@ Partial Class frmMain
         Me.mnuMain.PerformLayout()
         Me.stsStatus.ResumeLayout(False)
         Me.stsStatus.PerformLayout()
+        Me.stsMessage.ResumeLayout(False)
+        Me.stsMessage.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -299,6 +314,7 @@ Partial Class frmMain
     Friend WithEvents lblTurn As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblToMove As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblState As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents stsMessage As System.Windows.Forms.StatusStrip
     Friend WithEvents lblMessage As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents dspBoard As ReversiFlex.clsDispBoard
     Friend WithEvents dlgOpen As System.Windows.Forms.OpenFileDialog

@@ -23,9 +23,11 @@ Public Class frmMain
     End Function
 
     Private Sub UpdateStatus()
-        lblPlayer1.Text = m_oEngine(1).Name & ": " & m_oEngine.Score.Player1
-        lblPlayer2.Text = m_oEngine(2).Name & ": " & m_oEngine.Score.Player2
-        lblEmpty.Text = "Empty: " & m_oEngine.Score.Remaining
+        ' The engine counts its score only in play, so the counts come from the board on screen,
+        ' where a possible move marker stands on an empty cell.
+        lblPlayer1.Text = m_oEngine(1).Name & ": " & dspBoard.Board.ValueCount(clsReversiBoard.et_CellContent.Player1)
+        lblPlayer2.Text = m_oEngine(2).Name & ": " & dspBoard.Board.ValueCount(clsReversiBoard.et_CellContent.Player2)
+        lblEmpty.Text = "Empty: " & dspBoard.Board.ValueCount(clsReversiBoard.et_CellContent.Empty) + dspBoard.Board.ValueCount(clsReversiBoard.et_CellContent.PossibleMoves)
         lblTurn.Text = "Turn " & m_oEngine.Score.TurnNumber
         lblToMove.Text = "To move: " & m_oEngine.CurrentPlayer.Name
         lblState.Text = m_oEngine.GameState.ToString
@@ -129,13 +131,14 @@ Public Class frmMain
 
     Private Sub mnuBoardClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBoardClear.Click
         m_oEngine.ClearBoard()
-        dspBoard.Draw()
+        m_oEngine_RedrawNeeded()
     End Sub
 
     Private Sub mnuBoardSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBoardSize.Click
         Dim oSetBoardSize As New frmSetBoardSize
         If oSetBoardSize.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
         m_oEngine.SetBoardSize(oSetBoardSize.nudBoardWidth.Value, oSetBoardSize.nudBoardHeight.Value)
+        UpdateStatus()
     End Sub
 
     Private Sub mnuBoardRandomWalls_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBoardRandomWalls.Click
@@ -144,7 +147,7 @@ Public Class frmMain
         oInsertRandomWalls.nudQuantity.Maximum = dspBoard.Board.ValueCount(clsReversiBoard.et_CellContent.Empty)
         If oInsertRandomWalls.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
         m_oEngine.InsertRandomizedWalls(oInsertRandomWalls.WallCount)
-        dspBoard.Draw()
+        m_oEngine_RedrawNeeded()
     End Sub
 
     Private Sub mnuPlayShowMoves_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPlayShowMoves.Click
@@ -153,6 +156,7 @@ Public Class frmMain
 
     Private Sub mnuPlayPass_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPlayPass.Click
         m_oEngine.PlayerPass()
+        UpdateStatus()
     End Sub
 
     Private Sub mnuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpAbout.Click

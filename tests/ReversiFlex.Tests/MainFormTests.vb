@@ -79,6 +79,9 @@ Public Class MainFormTests
         Assert.False(m_oMain.mnuBoardPlacePlayer1.Checked)
         ClickCell(m_oMain.dspBoard, 1, 1)
         Assert.Equal(clsReversiBoard.et_CellContent.Wall, CType(Board(1, 1), clsReversiBoard.et_CellContent))
+        ClickCell(m_oMain.dspBoard, 4, 4, MouseButtons.Right)
+        Assert.Equal("Player 2: 1", m_oMain.lblPlayer2.Text)
+        Assert.Equal("Empty: 60", m_oMain.lblEmpty.Text)
         m_oMain.mnuBoardCustomize.PerformClick()
         Assert.False(m_oMain.mnuBoardCustomize.Checked)
         Assert.Equal(clsReversiEngine.eGameState.Pregame, m_oMain.m_oEngine.GameState)
@@ -88,6 +91,8 @@ Public Class MainFormTests
     Public Sub ClearBoardEmptiesEveryCell()
         m_oMain.mnuBoardClear.PerformClick()
         Assert.Equal(64, Board.ValueCount(clsReversiBoard.et_CellContent.Empty))
+        Assert.Equal("Player 1: 0", m_oMain.lblPlayer1.Text)
+        Assert.Equal("Empty: 64", m_oMain.lblEmpty.Text)
     End Sub
 
     <Fact>
@@ -96,12 +101,14 @@ Public Class MainFormTests
             Sub(oDialog)
                 Dim oSize As frmSetBoardSize = oDialog
                 oSize.nudBoardWidth.Value = 10
-                oSize.nudBoardHeight.Value = 6
+                oSize.nudBoardHeight.Value = 8
                 Press(oSize, "OK")
             End Sub)
         m_oMain.mnuBoardSize.PerformClick()
         Assert.Equal(10, Board.Width)
-        Assert.Equal(6, Board.Height)
+        Assert.Equal(8, Board.Height)
+        Assert.Equal("Player 2: 0", m_oMain.lblPlayer2.Text)
+        Assert.Equal("Empty: 80", m_oMain.lblEmpty.Text)
     End Sub
 
     <Fact>
@@ -114,6 +121,7 @@ Public Class MainFormTests
             End Sub)
         m_oMain.mnuBoardRandomWalls.PerformClick()
         Assert.Equal(30, Board.ValueCount(clsReversiBoard.et_CellContent.Wall))
+        Assert.Equal("Empty: 30", m_oMain.lblEmpty.Text)
     End Sub
 
     <Fact>
@@ -138,10 +146,22 @@ Public Class MainFormTests
         Assert.Equal(4, Board.ValueCount(clsReversiBoard.et_CellContent.PossibleMoves))
         m_oMain.mnuPlayPass.PerformClick()
         Assert.Equal("To move: Player 2", m_oMain.lblToMove.Text)
-        Assert.Equal(2, m_oMain.m_oEngine.Score.TurnNumber)
+        Assert.Equal("Turn 2", m_oMain.lblTurn.Text)
+        Assert.Equal("Empty: 60", m_oMain.lblEmpty.Text)
         ClickCell(m_oMain.dspBoard, 5, 3)
         Assert.Equal(0, Board.ValueCount(clsReversiBoard.et_CellContent.PossibleMoves))
         Assert.Equal("Player 2: 4", m_oMain.lblPlayer2.Text)
+    End Sub
+
+    <Fact>
+    Public Sub InvalidMoveMessageShowsWholeBesideLongNames()
+        m_oMain.m_oEngine(1).Name = "Alexandra"
+        m_oMain.m_oEngine(2).Name = "Bartholomew"
+        m_oMain.m_oEngine.GameState = clsReversiEngine.eGameState.Play
+        ClickCell(m_oMain.dspBoard, 1, 1)
+        Assert.Equal("Invalid move", m_oMain.lblMessage.Text)
+        Assert.Equal(ToolStripItemPlacement.Main, m_oMain.lblMessage.Placement)
+        Assert.True(m_oMain.lblMessage.Width >= m_oMain.lblMessage.GetPreferredSize(Size.Empty).Width)
     End Sub
 
     <Fact>
