@@ -41,10 +41,10 @@ Public Class clsBoard
         InitBoard(Width, Height)
     End Sub
 
-    Public Sub New(ByVal Width As Integer, ByVal Height As Integer, ByVal DefaultValue As Integer, Optional ByVal Border As Integer = Nothing)
+    Public Sub New(ByVal Width As Integer, ByVal Height As Integer, ByVal DefaultValue As Integer, Optional ByVal Border As Integer? = Nothing)
         m_DefaultValue = DefaultValue
-        m_BorderValue = Border
-        m_bHasBorder = Not (IsNothing(m_BorderValue))
+        m_BorderValue = Border.GetValueOrDefault()
+        m_bHasBorder = Border.HasValue
         InitBoard(Width, Height)
     End Sub
 
@@ -123,9 +123,9 @@ Public Class clsBoard
     End Sub
 
     Public Sub CreateBorder(ByVal rVal As Integer)
-        For x As Integer = 0 To 1
-            For y As Integer = 0 To 1
-                m_Cells(x * (m_Width + 1), y * (m_Height + 1)) = rVal
+        For x As Integer = 0 To m_Width + 1
+            For y As Integer = 0 To m_Height + 1
+                If x = 0 Or y = 0 Or x = m_Width + 1 Or y = m_Height + 1 Then m_Cells(x, y) = rVal
             Next
         Next
     End Sub

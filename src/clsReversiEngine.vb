@@ -246,8 +246,9 @@ Public Event RedrawNeeded()
         Else
             Me.StandardGame()
         End If
-        ' If the state was already Play, the setter does nothing, so no new snapshot is taken and
-        ' no computer move is started.
+        ' Leave Play first, as the setter does nothing when the state is already Play; entering
+        ' it then starts a computer player's move.
+        Me.GameState = eGameState.Pregame
         Me.GameState = eGameState.Play
         m_bUnsavedChanges = False
     End Sub
@@ -289,21 +290,13 @@ Public Event RedrawNeeded()
             'Get game board
             If UseAsStartingBoard Then
                 oXmlNode = oXmlDoc.SelectSingleNode("//game/board[@type='starting']")
-                ' Loading only a starting board leaves m_oStartingBoard, the turn data and the
-                ' players unchanged.
+                ' Loading only a starting board leaves the turn data unchanged, and the players
+                ' come back with their default settings.
                 m_oReversiBoard = LoadBoard(oXmlNode)
+                m_oStartingBoard = m_oReversiBoard.Copy
             Else
                 oXmlNode = oXmlDoc.SelectSingleNode("//game/board[@type='current']")
                 m_oReversiBoard = LoadBoard(oXmlNode)
-                ' Entering Play snapshots the current board as the starting board, so the file's
-                ' starting board must be loaded after this line or the snapshot would replace it.
-                ' If the state was already Play, the setter does nothing.
-                Me.GameState = eGameState.Play
-
-                'Get starting board
-                oXmlNode = oXmlDoc.SelectSingleNode("//game/board[@type='starting']")
-                m_oStartingBoard = LoadBoard(oXmlNode)
-
             End If
             If Not UseAsStartingBoard Then
 
@@ -331,12 +324,23 @@ Public Event RedrawNeeded()
             Me.RecalcScore()
             Me.DispBoard.Board = m_oReversiBoard
             If UseAsStartingBoard Then
+                Me.CurrentPlayer = m_oReversiBoard.Player(StartingPlayerNumber)
                 'The user is not editing so set game to pregame
                 If GameState <> eGameState.Customize Then 'Ensure that we stay in Customize state if we were already in it
                     Me.GameState = eGameState.Pregame
                 End If
             Else
-                'Do not change from play state but redraw the board
+                ' Enter Play only now that the turn player and the players are loaded, leaving it
+                ' first, as the setter does nothing when the state is already Play. Entering Play
+                ' snapshots the current board and counts turns from 1, and a computer player to
+                ' move plays at once, so the file's starting board is loaded after it and its
+                ' moves are counted on from the file's turn number.
+                Me.GameState = eGameState.Pregame
+                Me.GameState = eGameState.Play
+                'Get starting board
+                oXmlNode = oXmlDoc.SelectSingleNode("//game/board[@type='starting']")
+                m_oStartingBoard = LoadBoard(oXmlNode)
+                m_oScore.TurnNumber += iTurnNumber - 1
                 RaiseEvent RedrawNeeded()
             End If
             Me.m_bUnsavedChanges = False

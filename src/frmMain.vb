@@ -88,8 +88,6 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuGameRestart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGameRestart.Click
-        ' ResetGame enters Play; from Pregame that starts a computer player's move.
-        m_oEngine.GameState = clsReversiEngine.eGameState.Pregame
         m_oEngine.ResetGame()
     End Sub
 

@@ -89,6 +89,7 @@ Public Class EngineTests
     Public Sub SavedGameLoadsBack()
         m_oEngine.GameState = clsReversiEngine.eGameState.Play
         ClickCell(m_oDisplay, 3, 4)
+        ClickCell(m_oDisplay, 3, 3)
         m_oEngine(1).Name = "Ann"
         m_oEngine(2).Name = "Bob"
         m_oEngine(2).AIType = clsPlayer.et_AIType.SimpleAI
@@ -99,8 +100,8 @@ Public Class EngineTests
         Dim oLoaded As New clsReversiEngine(oDisplay)
         Assert.Equal(-1, oLoaded.LoadGame(sFile, False))
         Assert.Equal(Cells(m_oDisplay.Board), Cells(oDisplay.Board))
-        Assert.Equal(2, oLoaded.Score.TurnNumber)
-        Assert.Equal(2, oLoaded.CurrentPlayer.Number)
+        Assert.Equal(3, oLoaded.Score.TurnNumber)
+        Assert.Equal(1, oLoaded.CurrentPlayer.Number)
         Assert.Equal("Ann", oLoaded(1).Name)
         Assert.Equal("Bob", oLoaded(2).Name)
         Assert.Equal(clsPlayer.et_AIType.None, oLoaded(1).AIType)
@@ -109,6 +110,31 @@ Public Class EngineTests
         oLoaded.ResetGame()
         Assert.Equal(Cells(New clsReversiEngine(New clsDispBoard).DispBoard.Board), Cells(oDisplay.Board))
         File.Delete(sFile)
+    End Sub
+
+    <Fact>
+    Public Sub LoadedGameWithComputerToMovePlaysOn()
+        m_oEngine.GameState = clsReversiEngine.eGameState.Play
+        ClickCell(m_oDisplay, 3, 4)
+        m_oEngine(2).AIType = clsPlayer.et_AIType.SimpleAI
+        Dim sFile As String = Path.GetTempFileName()
+        m_oEngine.SaveGame(sFile, False)
+        Dim oLoaded As New clsReversiEngine(New clsDispBoard)
+        oLoaded.LoadGame(sFile, False)
+        Assert.Equal(3, oLoaded.Score.TurnNumber)
+        Assert.Equal(3, oLoaded.Score.Player2)
+        Assert.Equal(1, oLoaded.CurrentPlayer.Number)
+        File.Delete(sFile)
+    End Sub
+
+    <Fact>
+    Public Sub RestartInPlayWithComputerToStartPlaysAtOnce()
+        m_oEngine.GameState = clsReversiEngine.eGameState.Play
+        ClickCell(m_oDisplay, 3, 4)
+        m_oEngine(1).AIType = clsPlayer.et_AIType.SimpleAI
+        m_oEngine.ResetGame()
+        Assert.Equal(2, m_oEngine.Score.TurnNumber)
+        Assert.Equal(4, m_oEngine.Score.Player1)
     End Sub
 
     <Fact>

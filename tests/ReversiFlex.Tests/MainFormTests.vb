@@ -136,6 +136,10 @@ Public Class MainFormTests
         Assert.Equal(clsReversiBoard.et_CellContent.Wall, CType(Board(2, 2), clsReversiBoard.et_CellContent))
         Assert.Equal(2, Board.ValueCount(clsReversiBoard.et_CellContent.Player1))
         Assert.Equal(clsReversiEngine.eGameState.Customize, m_oMain.m_oEngine.GameState)
+        Assert.Same(Board.Player(1), m_oMain.m_oEngine.CurrentPlayer)
+        ' Restart returns to the board that was opened.
+        m_oMain.mnuGameRestart.PerformClick()
+        Assert.Equal(clsReversiBoard.et_CellContent.Wall, CType(Board(2, 2), clsReversiBoard.et_CellContent))
         File.Delete(sFile)
     End Sub
 
