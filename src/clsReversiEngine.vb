@@ -117,16 +117,16 @@ Public Event RedrawNeeded()
         End Get
     End Property
     Public Sub New()
-        ' The display board must exist before New_A, because StandardGame draws on it.
+        ' The display board must exist before Initialize, because StandardGame draws on it.
         Me.DispBoard = New clsDispBoard()
-        Me.New_A()
+        Me.Initialize()
     End Sub
     Public Sub New(ByVal DisplayBoard As clsDispBoard)
         Me.DispBoard = DisplayBoard
-        Me.New_A()
+        Me.Initialize()
         Me.DispBoard.Board = Me.m_oReversiBoard
     End Sub
-    Private Sub New_A()
+    Private Sub Initialize()
         'Common initialization 
 
         'Set up a board ready for a standard game start
