@@ -187,7 +187,7 @@ Public Event RedrawNeeded()
         Dim iEmptyCellCount As Integer
         Dim oEmptyCells As Collection
 
-        oEmptyCells = m_oReversiBoard.CellCollection(0)
+        oEmptyCells = m_oReversiBoard.CellCollection(clsReversiBoard.et_CellContent.Empty)
         ' Leave with no empty cells, otherwise the percentage rule would still try to place one
         ' wall.
         If oEmptyCells.Count = 0 Then Exit Sub
@@ -447,7 +447,7 @@ Public Event RedrawNeeded()
         'Recalculates the score directly from the board cell contents
         m_oScore.Player1 = m_oReversiBoard.ValueCount(m_oReversiBoard.Player(1).CellContent)
         m_oScore.Player2 = m_oReversiBoard.ValueCount(m_oReversiBoard.Player(2).CellContent)
-        m_oScore.Remaining = m_oReversiBoard.ValueCount(0)
+        m_oScore.Remaining = m_oReversiBoard.ValueCount(clsReversiBoard.et_CellContent.Empty)
     End Sub
     Private Sub AIMove(ByVal CurrentPlayer As clsPlayer)
 
