@@ -159,13 +159,9 @@ Public Class clsBoard
     ''' </summary>
     Public Function CellCollection(ByVal rValue As Integer) As Collection
         Dim col As Collection = New Collection
-        Dim Pos As t_Position
         For x As Integer = 1 To Width
             For y As Integer = 1 To Height
-                If m_Cells(x, y) = rValue Then
-                    Pos = New t_Position(x, y)
-                    col.Add(Pos)
-                End If
+                If m_Cells(x, y) = rValue Then col.Add(New t_Position(x, y))
             Next
         Next
         Return col

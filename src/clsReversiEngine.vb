@@ -216,9 +216,7 @@ Public Event RedrawNeeded()
     End Sub
     Public Sub ShowPossibleMoves()
         'Shows the possible moves on the board
-        Dim oPositionCollection As New Collection
-        oPositionCollection = m_oReversiBoard.PossibleMoves(Me.CurrentPlayer)
-        For Each oPosition As clsBoard.t_Position In oPositionCollection
+        For Each oPosition As clsBoard.t_Position In m_oReversiBoard.PossibleMoves(Me.CurrentPlayer)
             ' These markers are cleared by CleanBoard before the next move and when play stops.
             m_oReversiBoard.SetCell(oPosition.X, oPosition.Y, clsReversiBoard.et_CellContent.PossibleMoves)
         Next
@@ -452,7 +450,7 @@ Public Event RedrawNeeded()
     Private Sub AIMove(ByVal CurrentPlayer As clsPlayer)
 
 
-        Dim oMoveOptions As New Collection
+        Dim oMoveOptions As Collection
         Dim oMoveOption As clsBoard.t_Position
         Dim oBestMoveOption As New clsBoard.t_Position
         Dim dLastTimer As Double = DateAndTime.Timer
@@ -552,8 +550,7 @@ Public Event RedrawNeeded()
             oColumnNode = XMLBoard.SelectSingleNode("columns").ChildNodes(iColumnCount - 1)
             oColumnNode = oColumnNode.SelectSingleNode("cells")
             ' A column with no cells node stays as the new board left it.
-            If IsNothing(oColumnNode) Then
-            Else
+            If Not IsNothing(oColumnNode) Then
                 For iY = 1 To oColumnNode.ChildNodes.Count
                     oCellNode = oColumnNode.ChildNodes(iY - 1)
                     oReversiBoard.SetCell(iColumnCount, CInt(oCellNode.Attributes("y").Value), CInt(oCellNode.InnerText))
